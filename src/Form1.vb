@@ -731,9 +731,9 @@ Public Class Form1
         Dim buffer() As Byte
 
         If Me.cbxSendByHex.Checked Then
-            buffer = HexHelper.Hex2Buf(od.Ct & If(Me.cbxSendWithNewLine.Checked, vbCrLf, ""))
+            buffer = HexHelper.Hex2Buf(od.Ct & If(Me.cbxSendWithNewLine.Checked, " 0d 0a", ""))
         Else
-            buffer = HexHelper.Str2Buf(od.Ct & If(Me.cbxSendWithNewLine.Checked, vbCrLf, ""))
+            buffer = HexHelper.Str2Buf(HexHelper.Hex2Str(od.Ct) & If(Me.cbxSendWithNewLine.Checked, vbCrLf, ""))
         End If
 
         Dim m = New Msg(buffer) With {.IsRecv = False}

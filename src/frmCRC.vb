@@ -227,7 +227,7 @@ Public Class frmCRC
             End If
         ElseIf Width <= 16 Then
             If refin Then
-                poly = Reverse(CType(poly, UInt16) >> (16 - Width And &HF))
+                poly = Reverse(CType(poly, UInt16)) >> (16 - Width And &HF)
                 crc = InitialValue And &HFFFF
             Else
                 poly = (poly And &HFFFF) << (16 - Width)
@@ -236,7 +236,7 @@ Public Class frmCRC
             End If
         Else
             If refin Then
-                poly = Reverse(poly >> (32 - Width))
+                poly = Reverse(poly) >> (32 - Width)
                 crc = InitialValue And &HFFFFFFFFUI
             Else
                 poly = (poly And &HFFFFFFFFUI) << (32 - Width)
