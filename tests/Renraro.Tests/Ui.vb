@@ -85,4 +85,26 @@ Module Ui
         GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dgv, {New DataGridViewCellEventArgs(col, row)})
         Pump()
     End Sub
+    ''' <summary>
+    ''' Types the file name into the next open or save dialog and confirms it.
+    ''' </summary>
+    Sub ChooseFile(fn As String)
+        WhenShown(Function(x) x.GetType.Name = "DialogForm",
+                  Sub(x)
+                      AllControls(x).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fn
+                      AllControls(x).OfType(Of Button).First(Function(b) b.Text.Contains("Save") OrElse b.Text.Contains("Open")).PerformClick()
+                  End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Posts a left click to the control, so that its handler runs from the message loop.
+    ''' </summary>
+    Sub Click(c As Control)
+        Dim xplat = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI")
+        Dim msg = GetType(Control).Assembly.GetType("System.Windows.Forms.Msg")
+        Dim post = xplat.GetMethod("PostMessage", BindingFlags.NonPublic Or BindingFlags.Static, Nothing, {GetType(IntPtr), msg, GetType(IntPtr), GetType(IntPtr)}, Nothing)
+        Dim pos = New IntPtr((c.Height \ 2) << 16 Or (c.Width \ 2))
+        post.Invoke(Nothing, {c.Handle, [Enum].ToObject(msg, &H201), New IntPtr(1), pos})
+        post.Invoke(Nothing, {c.Handle, [Enum].ToObject(msg, &H202), IntPtr.Zero, pos})
+    End Sub
 End Module
