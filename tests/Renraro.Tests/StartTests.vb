@@ -5,6 +5,7 @@ Public Class StartTests
         Try
             ' The title comes from the entry assembly, Renraro.exe when started, the runner here.
             Assert.Equal(My.Application.Info.Title & " - 未命名", f.Text)
+            Assert.Equal("Renraro", GetType(Form1).Assembly.GetCustomAttributes(GetType(Reflection.AssemblyTitleAttribute), False).Cast(Of Reflection.AssemblyTitleAttribute).Single.Title)
             Assert.Equal("9600", f.cbxBaudrate.Text)
             Assert.Equal("8", f.cbxDataBits.Text)
             Assert.Equal("None", f.cbxParity.Text)
