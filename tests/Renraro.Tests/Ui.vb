@@ -30,11 +30,7 @@ Module Ui
     End Sub
 
     Sub Pump(Optional ms As Integer = 100)
-        Dim until = Now.AddMilliseconds(ms)
-        Do
-            Application.DoEvents()
-            Threading.Thread.Sleep(5)
-        Loop While Now < until
+        WaitFor(Function() False, ms)
     End Sub
 
     Function WaitFor(cond As Func(Of Boolean), Optional ms As Integer = 5000) As Boolean
