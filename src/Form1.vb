@@ -29,6 +29,8 @@ Public Class Form1
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' CurrPrj must exist before Init, which reads every field from it.
         Me.CurrPrj = New Project
+        ' Mono's TextBox brings a menu of its own, which would win over cmsSendTools.
+        Me.txtSend.ContextMenu = Nothing
         Me.Init()
         FillTools()
         ' Setting Checked fires tsmTopLevel_CheckedChanged, which applies TopMost to the form.
@@ -750,6 +752,8 @@ Public Class Form1
         If sfd.ShowDialog = Windows.Forms.DialogResult.OK Then
             Dim ok As Boolean = ProjectHelper.Save(Me.CurrPrj, sfd.FileName)
             If ok Then
+                Me.CurrPrj.fn = sfd.FileName
+                Me.Text = String.Format("{0} - {1}", My.Application.Info.Title, Path.GetFileName(Me.CurrPrj.fn))
                 MessageBox.Show("保存项目成功!", "提示", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             End If
         End If

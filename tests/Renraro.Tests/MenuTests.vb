@@ -64,10 +64,17 @@ Public Class MenuTests
     End Sub
 
     ''' <summary>
-    ''' Opens the input's menu, as a right click does, and clicks the item where it is enabled.
+    ''' Opens the input's menu as a right click does, with WM_CONTEXTMENU through the input box's
+    ''' WndProc, and clicks the item where it is enabled.
     ''' </summary>
     Private Function Use(item As ToolStripItem) As Boolean
-        f.cmsSendTools.Show(f.txtSend, 0, 0)
+        Const Flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        ' Mono's own TextBox menu, which the ContextMenu property does not show, would open instead, and
+        ' its menu loop ends the runner's X connection; so it is looked for before the right click.
+        Assert.Null(GetType(Control).GetField("context_menu", Flags).GetValue(f.txtSend))
+        Dim m = Message.Create(f.txtSend.Handle, &H7B, f.txtSend.Handle, New IntPtr(-1))
+        GetType(Control).GetMethod("WndProc", Flags).Invoke(f.txtSend, {m})
+        Assert.True(f.cmsSendTools.Visible)
         Dim enabled = item.Enabled
         item.PerformClick()
         f.cmsSendTools.Close()

@@ -29,6 +29,11 @@ Public Class ProjectTests
             Answer("OK")
             f.tsmSaveAs.PerformClick()
             Assert.True(File.Exists(fn))
+            Assert.EndsWith(" - a.prj", f.Text)
+            File.Delete(fn)
+            f.tsmSavePrj.PerformClick()
+            Assert.Equal("保存项目成功", f.tslState.Text)
+            Assert.True(File.Exists(fn))
 
             f.tsmNew.PerformClick()
             Assert.Equal(0, f.dgvList.Rows.Count)

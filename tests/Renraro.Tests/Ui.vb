@@ -21,10 +21,15 @@ Module Ui
     End Function
 
     ''' <summary>
-    ''' Closes the port and removes the form without the question about saving.
+    ''' Closes the port and the menus that a test left open, and removes the form without the
+    ''' question about saving. Mono fails to paint a menu whose form is gone, and with no handler
+    ''' for that error it ends the application, closing the next test's forms.
     ''' </summary>
     Sub Finish(f As Form1)
         If f.btnOpenClose.Text = "关闭" Then f.btnOpenClose.PerformClick()
+        f.cmsRich.Close()
+        f.cmsSendTools.Close()
+        f.tsmFile.HideDropDown()
         f.Dispose()
         Pump()
     End Sub
