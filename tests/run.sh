@@ -11,7 +11,7 @@ socat=$(bash "$root/stubs/serial-device.sh")
 trap 'kill $socat' EXIT
 set +e
 cd "$out"
-MONO_IOMAP=all LD_PRELOAD="$root/stubs/libptyioctl.so" xvfb-run -a -s "-screen 0 1280x900x24" timeout 1500 \
+MONO_IOMAP=all LD_PRELOAD="$root/stubs/libptyioctl.so" xvfb-run -a -s "-screen 0 1280x900x24 -noreset" timeout 1500 \
     mono xunit.console.exe Renraro.Tests.dll -noappdomain -xml "$out/results.xml" "$@"
 rc=$?
 python3 - "$out/results.xml" <<'PY'
