@@ -40,8 +40,9 @@ Public Class ComHardInfo
             Dim buffer As New StringBuilder(1000)
 
             Dim structObj As New SP_DEVINFO_DATA()
-            ' 28 = 4 + 16 + 4 + 4, the 32-bit layout of the native struct.
-            structObj.cbSize = 28
+            ' 28 = 4 + 16 + 4 + 4, the 32-bit layout of the native struct; 32 in a 64-bit process,
+            ' where Reserved takes 8 bytes on an 8-byte boundary.
+            structObj.cbSize = If(IntPtr.Size = 8, 32, 28)
             structObj.devInst = 0
             structObj.classGuid = Guid.Empty
             structObj.reserved = 0
@@ -50,7 +51,7 @@ Public Class ComHardInfo
             ' lists every present device.
             h = SetupDiGetClassDevs(g2, 0, IntPtr.Zero, 6)
 
-            If h.ToInt32 <> INVALID_HANDLE_VALUE Then
+            If h.ToInt64 <> INVALID_HANDLE_VALUE Then
                 Dim MemberIndex As UInteger = 0
                 ' Ends when SetupDiEnumDeviceInfo returns False past the last device.
                 While True
@@ -75,7 +76,7 @@ Public Class ComHardInfo
 
         Finally
             ' Also runs after the early Return, so the device list is freed in every case.
-            If h.ToInt32 <> INVALID_HANDLE_VALUE Then
+            If h.ToInt64 <> INVALID_HANDLE_VALUE Then
                 Call SetupDiDestroyDeviceInfoList(h)
             End If
         End Try

@@ -205,9 +205,9 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Raised by SerialPort on a worker thread, not the UI thread. Only the RichTextBox update is
-    ''' marshalled through BeginInvoke. RecvNum reaches the status bar through Timer2's one-second
-    ''' refresh.
+    ''' Raised by SerialPort on a worker thread, not the UI thread. The message list, RecvNum and
+    ''' the RichTextBox are updated through BeginInvoke, on the UI thread that sends and clears
+    ''' them too. RecvNum reaches the status bar through Timer2's one-second refresh.
     ''' </summary>
     Private Sub DataReceived(ByVal sender As Object, ByVal e As SerialDataReceivedEventArgs)
         Try
@@ -219,13 +219,14 @@ Public Class Form1
                 Me.sp.Read(ba, 0, len)
 
                 Dim m As New Msg(ba)
-                Me.CurrPrj.Msgs.Add(m)
 
-                CurrPrj.RecvNum += ba.Length
-
-                ' BeginInvoke queues the display update and returns without waiting, so this
-                ' handler does not block on the UI.
-                Me.BeginInvoke(Sub() RichHelper.AddLine(rich, CurrPrj, m))
+                ' BeginInvoke queues the update and returns without waiting, so this handler does
+                ' not block on the UI.
+                Me.BeginInvoke(Sub()
+                                   Me.CurrPrj.Msgs.Add(m)
+                                   CurrPrj.RecvNum += ba.Length
+                                   RichHelper.AddLine(rich, CurrPrj, m)
+                               End Sub)
             End If
         Catch ex As Exception
             Debug.Print(ex.ToString)

@@ -11,7 +11,7 @@ Module Module1
 
         ' Runs on a background task so the window opens without waiting for the update check.
         Task.Factory.StartNew(Sub()
-                                  updater = New AutoUpdateHelper("http://updates.example/download/serialtool", "update.xml", 18000)
+                                  updater = New AutoUpdateHelper("https://updates.example/download/serialtool", "update.xml", 18000)
                                   Call updater.Start()
                               End Sub)
 

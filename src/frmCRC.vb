@@ -68,6 +68,7 @@ Public Class frmCRC
     ''' <returns></returns>
     Public Function Calc(buf As Byte()) As String Implements ITools.Calc
         lblState.Visible = False
+        txtResult.Text = ""
         Try
 
             ' Blank fields count as zero. Bad hex or a value over 32 bits throws, and the
@@ -97,7 +98,7 @@ Public Class frmCRC
             lblState.Text = "   " & ex.Message
             lblState.Visible = True
         End Try
-        ' On failure the box keeps the previous result, and that is what gets returned.
+        ' A failure before the result is set leaves the box empty, and that is what gets returned.
         Return txtResult.Text
     End Function
 

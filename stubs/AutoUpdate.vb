@@ -1,5 +1,5 @@
 ' Stand-in for the AutoUpdate library, which can't be had here: just the members that Module1
-' calls. Start fetches <address>/<file name> over HTTP, reads the version that the XML holds
+' calls. Start fetches <address>/<file name> over HTTPS, reads the version that the XML holds
 ' (<update><Version>1.2.0.0</Version></update>) and, where it is newer than the running
 ' program's, tells the user in a message box. Where the server can't be reached or the file
 ' can't be read it does nothing.

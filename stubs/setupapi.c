@@ -5,6 +5,7 @@
    it beside Renraro.exe, where Mono finds it for DllImport("setupapi.dll"). */
 #include <dirent.h>
 #include <limits.h>
+#include <stdint.h>
 #include <stdio.h>
 #include <stdlib.h>
 #include <string.h>
@@ -18,7 +19,7 @@ typedef struct {
     int cbSize;
     unsigned char classGuid[16];
     int devInst;
-    unsigned long long reserved;
+    uintptr_t reserved;
 } SP_DEVINFO_DATA;
 
 typedef struct {
@@ -38,6 +39,11 @@ static DEVICE_SET *set_of(void *h) {
     return i >= 0 && i < MAX_SETS ? sets[i] : NULL;
 }
 
+/* As Windows, a cbSize other than the native struct's size is refused. */
+static int valid(SP_DEVINFO_DATA *data) {
+    return data && data->cbSize == (int)sizeof *data;
+}
+
 void *SetupDiGetClassDevs(void *classGuid, unsigned int enumerator, void *hwndParent, unsigned int flags) {
     for (long i = 0; i < MAX_SETS; i++) {
         if (sets[i]) continue;
@@ -55,15 +61,15 @@ void *SetupDiGetClassDevs(void *classGuid, unsigned int enumerator, void *hwndPa
 
 int SetupDiEnumDeviceInfo(void *h, unsigned int index, SP_DEVINFO_DATA *data) {
     DEVICE_SET *set = set_of(h);
-    if (!set || index >= (unsigned int)set->count) return 0;
-    if (data) data->devInst = (int)index;
+    if (!set || !valid(data) || index >= (unsigned int)set->count) return 0;
+    data->devInst = (int)index;
     return 1;
 }
 
 int SetupDiGetDeviceRegistryProperty(void *h, SP_DEVINFO_DATA *data, unsigned int property, unsigned int regType,
                                      char *buffer, unsigned int size, void *requiredSize) {
     DEVICE_SET *set = set_of(h);
-    if (!set || !data || data->devInst < 0 || data->devInst >= set->count || property != SPDRP_FRIENDLYNAME || !buffer) return 0;
+    if (!set || !valid(data) || data->devInst < 0 || data->devInst >= set->count || property != SPDRP_FRIENDLYNAME || !buffer) return 0;
     const char *name = set->names[data->devInst];
     char path[PATH_MAX], sys[PATH_MAX], link[PATH_MAX], words[PATH_MAX];
     snprintf(path, sizeof path, "/dev/%s", name);

@@ -40,7 +40,7 @@ Public Class RuleTests
             crc.cbxRefout.Checked = reflected
             Assert.Equal(result, crc.Calc(Check))
             crc.txtPoly.Text = "XYZ"
-            Assert.Equal(result, crc.Calc(Check))
+            Assert.Equal("", crc.Calc(Check))
             Assert.NotEqual("   已复制到剪贴板", crc.lblState.Text)
         End Using
     End Sub
