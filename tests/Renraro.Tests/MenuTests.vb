@@ -1,6 +1,6 @@
 ''' <summary>
-''' The menus of Form1: the check tools (job 10), the log's and the input's context menus (jobs 11
-''' and 12), calculator and notepad (13), about (15), and the error log (17).
+''' The menus of Form1: the check tools, the log's and the input's context menus, calculator and
+''' notepad, about, and the error log.
 ''' </summary>
 Public Class MenuTests
     Implements IDisposable

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 8, saved commands, through Form1 and frmEditOrder as a user drives them.
+''' Saved commands, through Form1 and frmEditOrder as a user drives them.
 ''' </summary>
 Public Class OrderTests
     Implements IDisposable

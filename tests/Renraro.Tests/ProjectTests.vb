@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 9, projects, and job 14, always on top, through Form1 and the program's helpers.
+''' Projects, and always on top, through Form1 and the program's helpers.
 ''' </summary>
 Public Class ProjectTests
     Implements IDisposable

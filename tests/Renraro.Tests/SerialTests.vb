@@ -1,8 +1,9 @@
 Imports System.IO.Ports
 
 ''' <summary>
-''' Jobs 2 to 7, with the device stand-in of stubs/serial-device.sh running: Form1's port is
-''' /dev/ttyUSB0, and the device's side is read and written here.
+''' The port list, open and close, send, receive, display and loop send, with the device stand-in
+''' of stubs/serial-device.sh running: Form1's port is /dev/ttyUSB0, and the device's side is read
+''' and written here.
 ''' </summary>
 Public Class SerialTests
     Implements IDisposable
