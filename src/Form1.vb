@@ -63,7 +63,7 @@ Public Class Form1
         Me.SaveAs()
     End Sub
 
-    Private Sub tsmSave_Click(sender As Object, e As EventArgs) Handles tsmSaveOrder.Click
+    Private Sub tsmSaveOrder_Click(sender As Object, e As EventArgs) Handles tsmSaveOrder.Click
         ' Input that is empty or whitespace only is not offered for saving. cmsSendMenu_Opening
         ' disables the item in that case too.
         If Not String.IsNullOrEmpty(Me.txtSend.Text.Trim) Then
