@@ -21,7 +21,7 @@ Public Class Func
             Dim pt As PortInfo = New PortInfo()
             pt.Name = port
             ' Each port runs a full SetupAPI device enumeration.
-            pt.DriveName = ComHardInfo.get_com_name(port)
+            pt.FriendlyName = ComHardInfo.get_com_name(port)
             ports.Add(pt)
         Next
         Return ports.ToArray

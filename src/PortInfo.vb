@@ -3,9 +3,9 @@
 ''' </summary>
 Public Class PortInfo
     Public Property Name As String
-    Public Property DriveName As String
+    Public Property FriendlyName As String
 
     Public Overrides Function ToString() As String
-        Return If(String.IsNullOrEmpty(DriveName), Name, DriveName)
+        Return If(String.IsNullOrEmpty(FriendlyName), Name, FriendlyName)
     End Function
 End Class
