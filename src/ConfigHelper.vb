@@ -8,21 +8,19 @@ Public Class ConfigHelper
         f_Cfg = Application.StartupPath & "\config.xml"
         Try
             If My.Computer.FileSystem.FileExists(f_Cfg) Then
-                Dim Config_ As Config
-                Config_ = XmlHelper.XmlDeserialize(Of Config)(My.Computer.FileSystem.ReadAllText(f_Cfg))
-                Return Config_
+                Return XmlHelper.XmlDeserialize(Of Config)(My.Computer.FileSystem.ReadAllText(f_Cfg))
             End If
         Catch ex As Exception
         End Try
         Return New Config
     End Function
 
-    Friend Shared Function Save(ByVal currPrj As Config) As Boolean
+    Friend Shared Function Save(ByVal config As Config) As Boolean
         Try
             Dim f_Cfg As String
             f_Cfg = Application.StartupPath & "\config.xml"
             ' Overwrites the whole file. Any error yields False instead of throwing.
-            Call My.Computer.FileSystem.WriteAllText(f_Cfg, XmlHelper.XmlSerializer(Of Config)(currPrj), False)
+            Call My.Computer.FileSystem.WriteAllText(f_Cfg, XmlHelper.XmlSerializer(Of Config)(config), False)
             Return True
         Catch ex As Exception
         End Try

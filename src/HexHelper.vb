@@ -1,9 +1,7 @@
 Public Class HexHelper
 
     Public Shared Function Hex2Str(ByVal hex As String) As String
-        Dim buf() As Byte
-        buf = Hex2Buf(hex)
-        Return System.Text.Encoding.UTF8.GetString(buf)
+        Return System.Text.Encoding.UTF8.GetString(Hex2Buf(hex))
     End Function
 
     Public Shared Function Hex2Buf(ByVal hex As String) As Byte()
@@ -19,9 +17,7 @@ Public Class HexHelper
     End Function
 
     Friend Shared Function Str2Hex(text As String) As String
-        Dim buf() As Byte
-        buf = System.Text.Encoding.UTF8.GetBytes(text)
-        Return Buf2Hex(buf)
+        Return Buf2Hex(System.Text.Encoding.UTF8.GetBytes(text))
     End Function
 
     Public Shared Function Buf2Hex(ByVal buf As Byte()) As String

@@ -302,7 +302,7 @@ Public Class frmCRC
             If Not refin Then
                 crc = (crc And &HFFFFFFFFUI) >> (32 - Width)
             Else
-                crc = Reverse(CUInt(crc And &HFFFFFFFFUI))
+                crc = Reverse(crc And &HFFFFFFFFUI)
             End If
         End If
 
@@ -325,7 +325,7 @@ Public Class frmCRC
             Dim result As UInt32 = crc And &HFFFFFFFFUI
             If refout Then result = Reverse(result)
             If XorOut <> 0 Then result = result Xor (XorOut And &HFFFFFFFFUI)
-            Dim tmp = BitConverter.GetBytes(CUInt(result) And &HFFFFFFFFUI)
+            Dim tmp = BitConverter.GetBytes(result And &HFFFFFFFFUI)
             Array.Reverse(tmp)
             Return tmp
         End If
