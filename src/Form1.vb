@@ -321,6 +321,9 @@ Public Class Form1
                 Dim od As Order = CType(Me.dgvList.SelectedRows.Item(0).DataBoundItem, Order)
                 Me.CurrPrj.Orders.Remove(od)
                 Me.dgvList.DataSource = Nothing
+                ' A List(Of Order) does not tell the form's CurrencyManager of the removal; after the
+                ' last row goes its position would point past the end when the list is bound again.
+                CType(Me.BindingContext(Me.CurrPrj.Orders), CurrencyManager).Refresh()
                 Me.dgvList.DataSource = Me.CurrPrj.Orders
                 Me.CurrPrj.changed = True
             End If

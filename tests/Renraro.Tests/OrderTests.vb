@@ -55,5 +55,20 @@ Public Class OrderTests
         Answer("Yes")
         f.tsmRemoveOrder.PerformClick()
         Assert.Equal(0, f.dgvList.Rows.Count)
+
+        ' With two saved, deleting the last leaves the first to send from its icon.
+        f.cbxSendByHex.Checked = True
+        For Each ct In {"AA BB", "CC DD"}
+            f.txtSend.Text = ct
+            FillDialog(ct)
+            f.tsmSaveOrder.PerformClick()
+        Next
+        f.dgvList.CurrentCell = f.dgvList.Rows(1).Cells(1)
+        ClickCell(f.dgvList, 1, 1)
+        Answer("Yes")
+        f.tsmRemoveOrder.PerformClick()
+        Assert.Equal(1, f.dgvList.Rows.Count)
+        ClickCell(f.dgvList, 0, 0)
+        Assert.EndsWith("]AA BB 0D 0A", LastLine())
     End Sub
 End Class
